@@ -1,0 +1,210 @@
+' Stand-in for the web service: one instance serves WebServiceAplSoap on its own data, loaded at
+' start from Dados.xml beside the program and kept in memory. Autentica opens the one session and
+' Logout closes it; with no session every other operation refuses.
+<ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, IncludeExceptionDetailInFaults:=True)>
+Public Class Servico
+    Implements WebServiceAplSoap
+
+    Private ReadOnly dados As New DataSet()
+    Private usuarioAtivo As String
+
+    Public Sub New()
+        Me.dados.ReadXml(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Dados.xml"))
+    End Sub
+
+    ' Hosts one instance over a BasicHttpBinding at endereco, a loopback address.
+    Public Shared Function Inicia(ByVal endereco As String) As ServiceHost
+        Dim uri As New Uri(endereco)
+        If Not uri.IsLoopback Then Throw New ArgumentException("only loopback addresses: " & endereco)
+        Dim host As New ServiceHost(New Servico(), uri)
+        host.AddServiceEndpoint(GetType(WebServiceAplSoap), New BasicHttpBinding(), "")
+        host.Open()
+        Return host
+    End Function
+
+    ' The reply of a refused call: only resultado set.
+    Private Function Recusa(Of T As New)(ByVal resultado As EResultado) As T
+        Dim resposta As Object = New T()
+        resposta.resultado = resultado
+        Return CType(resposta, T)
+    End Function
+
+    Private ReadOnly Property Autenticado() As Boolean
+        Get
+            Return Me.usuarioAtivo IsNot Nothing
+        End Get
+    End Property
+
+    ' For operations whose reply has no resultado: a fault when no session is open.
+    Private Sub ExigeSessao()
+        If Not Me.Autenticado Then Throw New FaultException("nao autenticado: call Autentica first")
+    End Sub
+
+    ' The row of tabela with that codigo, or Nothing.
+    Private Function Linha(ByVal tabela As String, ByVal codigo As Integer) As DataRow
+        Return Me.dados.Tables(tabela).AsEnumerable().FirstOrDefault(Function(r) CInt(r("codigo")) = codigo)
+    End Function
+
+    Private Function ProximoCodigo(ByVal tabela As String) As Integer
+        Return Me.dados.Tables(tabela).AsEnumerable().Select(Function(r) CInt(r("codigo"))).DefaultIfEmpty(0).Max() + 1
+    End Function
+
+    ' Copies the members of obj that have a column of the same name, but codigo, into the row.
+    Private Shared Sub Copia(ByVal obj As Object, ByVal linha As DataRow)
+        For Each coluna As DataColumn In linha.Table.Columns
+            Dim membro = obj.GetType().GetProperty(coluna.ColumnName)
+            If membro IsNot Nothing AndAlso coluna.ColumnName <> "codigo" Then linha(coluna) = If(membro.GetValue(obj), DBNull.Value)
+        Next
+    End Sub
+
+    ' A data class filled from the columns of the row that name its members.
+    Private Shared Function Objeto(Of T As New)(ByVal linha As DataRow) As T
+        Dim obj As New T()
+        For Each coluna As DataColumn In linha.Table.Columns
+            Dim membro = GetType(T).GetProperty(coluna.ColumnName)
+            If membro IsNot Nothing AndAlso Not linha.IsNull(coluna) Then membro.SetValue(obj, linha(coluna))
+        Next
+        Return obj
+    End Function
+
+    Private Function CamposDisponiveis(ByVal tabela As String) As String
+        Me.ExigeSessao()
+        Return String.Join(",", Me.dados.Tables(tabela).Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
+    End Function
+
+    ' A table named as tabela with the rows given and the columns in campos (every column when
+    ' campos is empty); Nothing when campos names a column that tabela lacks.
+    Private Function Colunas(ByVal tabela As String, ByVal linhas As IEnumerable(Of DataRow), ByVal campos As String) As DataTable
+        Dim origem = Me.dados.Tables(tabela)
+        Dim nomes = If(campos, "").Split(","c).Select(Function(c) c.Trim()).Where(Function(c) c <> "").ToArray()
+        If nomes.Length = 0 Then nomes = origem.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray()
+        If nomes.Any(Function(c) Not origem.Columns.Contains(c)) Then Return Nothing
+        Dim copia = origem.Clone()
+        For Each r In linhas
+            copia.ImportRow(r)
+        Next
+        Return New DataView(copia).ToTable(tabela, False, nomes)
+    End Function
+
+    ' Answers a list operation: at most 50 of the rows, ordered by codigo, from posInicial on.
+    Private Function Lista(Of T As New)(ByVal parametros As T, ByVal tabela As String, ByVal filtro As Func(Of DataRow, Boolean)) As T
+        If Not Me.Autenticado Then Return Me.Recusa(Of T)(EResultado.nao_autenticado)
+        Dim p As Object = parametros
+        Dim linhas = Me.dados.Tables(tabela).AsEnumerable().Where(filtro).OrderBy(Function(r) CInt(r("codigo")))
+        p.lista = Me.Colunas(tabela, linhas.Skip(CInt(p.posInicial)).Take(50), CStr(p.campos))
+        If p.lista Is Nothing Then Return Me.Recusa(Of T)(EResultado.nao_definido)
+        p.resultado = EResultado.sucesso
+        Return parametros
+    End Function
+
+    Private Shared Function Contem(ByVal texto As Object, ByVal parte As String) As Boolean
+        Return String.IsNullOrEmpty(parte) OrElse (Not IsDBNull(texto) AndAlso CStr(texto).IndexOf(parte, StringComparison.OrdinalIgnoreCase) >= 0)
+    End Function
+
+    Public Function Autentica(ByVal login As String, ByVal usuario As String, ByVal senha As String) As cAutentiaca Implements WebServiceAplSoap.Autentica
+        Dim erro As String = Nothing
+        If String.IsNullOrEmpty(usuario) Then
+            erro = "usuario vazio"
+        ElseIf String.IsNullOrEmpty(senha) Then
+            erro = "senha vazia"
+        ElseIf Not Me.dados.Tables("Contas").AsEnumerable().Any(Function(r) CStr(r("login")) = login AndAlso CStr(r("usuario")) = usuario AndAlso CStr(r("senha")) = senha) Then
+            erro = "login, usuario ou senha incorretos"
+        End If
+        Me.usuarioAtivo = If(erro Is Nothing, usuario, Nothing)
+        Return New cAutentiaca With {.resultado = If(erro Is Nothing, EResultado.sucesso, EResultado.nao_autenticado), .erro = erro}
+    End Function
+
+    Public Function Logout() As Object Implements WebServiceAplSoap.Logout
+        Dim usuario = Me.usuarioAtivo
+        Me.usuarioAtivo = Nothing
+        Return usuario
+    End Function
+
+    Public Function ContatosBusca(ByVal codigo As String) As cContato Implements WebServiceAplSoap.ContatosBusca
+        If Not Me.Autenticado Then Return Me.Recusa(Of cContato)(EResultado.nao_autenticado)
+        Dim numero As Integer
+        Dim contato = If(Integer.TryParse(codigo, numero), Me.Linha("Contatos", numero), Nothing)
+        If contato Is Nothing Then Return Me.Recusa(Of cContato)(EResultado.nao_encontrado)
+        Return Objeto(Of cContato)(contato)
+    End Function
+
+    Public Function ContatosGrava(ByVal creg As cContato) As cContato Implements WebServiceAplSoap.ContatosGrava
+        If Not Me.Autenticado Then Return Me.Recusa(Of cContato)(EResultado.nao_autenticado)
+        Dim tabela = Me.dados.Tables("Contatos")
+        Dim contato = Me.Linha("Contatos", creg.codigo)
+        If creg.codigo = 0 Then
+            contato = tabela.NewRow()
+            contato("codigo") = Me.ProximoCodigo("Contatos")
+            contato("grupo") = 0
+            tabela.Rows.Add(contato)
+        ElseIf contato Is Nothing Then
+            Return Me.Recusa(Of cContato)(EResultado.nao_encontrado)
+        End If
+        Copia(creg, contato)
+        Return Objeto(Of cContato)(contato)
+    End Function
+
+    Public Function ContatosListaCamposDisponiveis() As String Implements WebServiceAplSoap.ContatosListaCamposDisponiveis
+        Return Me.CamposDisponiveis("Contatos")
+    End Function
+
+    Public Function ContatosLista(ByVal parametros As cContatoLista) As cContatoLista Implements WebServiceAplSoap.ContatosLista
+        Return Me.Lista(parametros, "Contatos", Function(r) Contem(r("nome"), parametros.filtroNome) AndAlso (parametros.filtroGrupo = 0 OrElse CInt(r("grupo")) = parametros.filtroGrupo))
+    End Function
+
+    Private Shared Function NaoServida() As FaultException
+        Return New FaultException("operation not served yet by the stand-in")
+    End Function
+
+    Public Function AtividadesListaCamposDisponiveis() As String Implements WebServiceAplSoap.AtividadesListaCamposDisponiveis
+        Throw NaoServida()
+    End Function
+
+    Public Function AtividadesLista(ByVal parametros As cAtividadesLista) As cAtividadesLista Implements WebServiceAplSoap.AtividadesLista
+        Throw NaoServida()
+    End Function
+
+    Public Function VendasListaCamposDisponiveis() As String Implements WebServiceAplSoap.VendasListaCamposDisponiveis
+        Throw NaoServida()
+    End Function
+
+    Public Function VendasLista(ByVal parametros As cVendasLista) As cVendasLista Implements WebServiceAplSoap.VendasLista
+        Throw NaoServida()
+    End Function
+
+    Public Function BuscaVendaCodigo(ByVal codigo As String) As cVenda Implements WebServiceAplSoap.BuscaVendaCodigo
+        Throw NaoServida()
+    End Function
+
+    Public Function GravaVenda(ByVal creg As cVenda) As Integer Implements WebServiceAplSoap.GravaVenda
+        Throw NaoServida()
+    End Function
+
+    Public Function GeraCobrancaVenda(ByVal codVenda As Integer, ByVal vencimento As Date, ByVal valor As Double) As Integer Implements WebServiceAplSoap.GeraCobrancaVenda
+        Throw NaoServida()
+    End Function
+
+    Public Function GeraLinkCobranca(ByVal codTitulo As Integer) As String Implements WebServiceAplSoap.GeraLinkCobranca
+        Throw NaoServida()
+    End Function
+
+    Public Function ProdutosListaCamposDisponiveis() As String Implements WebServiceAplSoap.ProdutosListaCamposDisponiveis
+        Throw NaoServida()
+    End Function
+
+    Public Function ProdutosBusca(ByVal nome As String, ByVal campos As String, ByVal filtro As String) As DataSet Implements WebServiceAplSoap.ProdutosBusca
+        Throw NaoServida()
+    End Function
+
+    Public Function NotaFiscalCarrega(ByVal codNota As Integer) As Xml.XmlNode Implements WebServiceAplSoap.NotaFiscalCarrega
+        Throw NaoServida()
+    End Function
+
+    Public Function NotaFiscalPrepara(ByVal codNota As Integer) As String Implements WebServiceAplSoap.NotaFiscalPrepara
+        Throw NaoServida()
+    End Function
+
+    Public Function MarketingRegistraEmail(ByVal lista As Integer, ByVal nome As String, ByVal email As String) As String Implements WebServiceAplSoap.MarketingRegistraEmail
+        Throw NaoServida()
+    End Function
+End Class
