@@ -26,6 +26,7 @@ Public Class ContatosTests
         Dim cliente = ServicoFixture.Conecta()
         Assert.Equal("ana", cliente.Logout())
         Assert.Equal(EResultado.nao_autenticado, cliente.ContatosBusca("1").resultado)
+        Assert.ThrowsAny(Of FaultException)(Sub() cliente.ContatosListaCamposDisponiveis())
     End Sub
 
     <Fact>
@@ -38,9 +39,7 @@ Public Class ContatosTests
         Assert.NotEqual(0, gravado.codigo)
         Dim lido = cliente.ContatosBusca(gravado.codigo.ToString())
         Assert.Equal(EResultado.sucesso, lido.resultado)
-        For Each membro In GetType(cContato).GetProperties().Where(Function(p) p.Name <> "codigo")
-            Assert.Equal(membro.GetValue(contato), membro.GetValue(lido))
-        Next
+        ServicoFixture.MesmosCampos(contato, lido, "codigo")
         Assert.Equal(gravado.codigo, lido.codigo)
         Assert.Equal(EResultado.nao_encontrado, cliente.ContatosBusca("999").resultado)
     End Sub

@@ -13,6 +13,13 @@ Public Class ServicoFixture
         Return cliente
     End Function
 
+    ' Every public member of lido but those named in exceto has the value it has in esperado.
+    Public Shared Sub MesmosCampos(ByVal esperado As Object, ByVal lido As Object, ByVal ParamArray exceto As String())
+        For Each membro In esperado.GetType().GetProperties().Where(Function(p) Not exceto.Contains(p.Name))
+            Assert.True(Object.Equals(membro.GetValue(esperado), membro.GetValue(lido)), membro.Name & ": " & CStr(membro.GetValue(lido)))
+        Next
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Me.host.Close()
     End Sub

@@ -45,8 +45,28 @@ Public Class Servico
         Return Me.dados.Tables(tabela).AsEnumerable().FirstOrDefault(Function(r) CInt(r("codigo")) = codigo)
     End Function
 
-    Private Function ProximoCodigo(ByVal tabela As String) As Integer
-        Return Me.dados.Tables(tabela).AsEnumerable().Select(Function(r) CInt(r("codigo"))).DefaultIfEmpty(0).Max() + 1
+    ' The row of tabela to store codigo in: a new row under the next free codigo when codigo is 0,
+    ' else the row with that codigo, or Nothing when there is none.
+    Private Function LinhaParaGravar(ByVal tabela As String, ByVal codigo As Integer) As DataRow
+        If codigo <> 0 Then Return Me.Linha(tabela, codigo)
+        Dim nova = Me.dados.Tables(tabela).NewRow()
+        nova("codigo") = Me.dados.Tables(tabela).AsEnumerable().Select(Function(r) CInt(r("codigo"))).DefaultIfEmpty(0).Max() + 1
+        Me.dados.Tables(tabela).Rows.Add(nova)
+        Return nova
+    End Function
+
+    ' The reply of a search by codigo: the row's data class, nao_encontrado when codigo is not a
+    ' number or no row has it.
+    Private Function Busca(Of T As New)(ByVal tabela As String, ByVal codigo As String) As T
+        If Not Me.Autenticado Then Return Me.Recusa(Of T)(EResultado.nao_autenticado)
+        Dim numero As Integer
+        Dim encontrada = If(Integer.TryParse(codigo, numero), Me.Linha(tabela, numero), Nothing)
+        If encontrada Is Nothing Then Return Me.Recusa(Of T)(EResultado.nao_encontrado)
+        Return Objeto(Of T)(encontrada)
+    End Function
+
+    Private Function ItensDaVenda(ByVal codVenda As Integer) As DataRow()
+        Return Me.dados.Tables("Itens").AsEnumerable().Where(Function(r) CInt(r("codVenda")) = codVenda).OrderBy(Function(r) CInt(r("codItem"))).ToArray()
     End Function
 
     ' Copies the members of obj that have a column of the same name, but codigo, into the row.
@@ -121,25 +141,13 @@ Public Class Servico
     End Function
 
     Public Function ContatosBusca(ByVal codigo As String) As cContato Implements WebServiceAplSoap.ContatosBusca
-        If Not Me.Autenticado Then Return Me.Recusa(Of cContato)(EResultado.nao_autenticado)
-        Dim numero As Integer
-        Dim contato = If(Integer.TryParse(codigo, numero), Me.Linha("Contatos", numero), Nothing)
-        If contato Is Nothing Then Return Me.Recusa(Of cContato)(EResultado.nao_encontrado)
-        Return Objeto(Of cContato)(contato)
+        Return Me.Busca(Of cContato)("Contatos", codigo)
     End Function
 
     Public Function ContatosGrava(ByVal creg As cContato) As cContato Implements WebServiceAplSoap.ContatosGrava
         If Not Me.Autenticado Then Return Me.Recusa(Of cContato)(EResultado.nao_autenticado)
-        Dim tabela = Me.dados.Tables("Contatos")
-        Dim contato = Me.Linha("Contatos", creg.codigo)
-        If creg.codigo = 0 Then
-            contato = tabela.NewRow()
-            contato("codigo") = Me.ProximoCodigo("Contatos")
-            contato("grupo") = 0
-            tabela.Rows.Add(contato)
-        ElseIf contato Is Nothing Then
-            Return Me.Recusa(Of cContato)(EResultado.nao_encontrado)
-        End If
+        Dim contato = Me.LinhaParaGravar("Contatos", creg.codigo)
+        If contato Is Nothing Then Return Me.Recusa(Of cContato)(EResultado.nao_encontrado)
         Copia(creg, contato)
         Return Objeto(Of cContato)(contato)
     End Function
@@ -165,27 +173,60 @@ Public Class Servico
     End Function
 
     Public Function VendasListaCamposDisponiveis() As String Implements WebServiceAplSoap.VendasListaCamposDisponiveis
-        Throw NaoServida()
+        Return Me.CamposDisponiveis("Vendas")
     End Function
 
     Public Function VendasLista(ByVal parametros As cVendasLista) As cVendasLista Implements WebServiceAplSoap.VendasLista
-        Throw NaoServida()
+        Dim p = parametros
+        Return Me.Lista(parametros, "Vendas", Function(r) (p.filtroVendedor = 0 OrElse CInt(r("codVendedor")) = p.filtroVendedor) AndAlso
+            (String.IsNullOrEmpty(p.filtroSituacao) OrElse String.Equals(r("situacao").ToString(), p.filtroSituacao, StringComparison.OrdinalIgnoreCase)) AndAlso
+            (p.dataIni = Date.MinValue OrElse CDate(r("dataPedido")).Date >= p.dataIni.Date) AndAlso
+            (p.dataFin = Date.MinValue OrElse CDate(r("dataPedido")).Date <= p.dataFin.Date))
     End Function
 
     Public Function BuscaVendaCodigo(ByVal codigo As String) As cVenda Implements WebServiceAplSoap.BuscaVendaCodigo
-        Throw NaoServida()
+        Dim venda = Me.Busca(Of cVenda)("Vendas", codigo)
+        If venda.resultado = EResultado.sucesso Then venda.itens = Me.ItensDaVenda(venda.codigo).Select(AddressOf Objeto(Of cVendaItem)).ToArray()
+        Return venda
     End Function
 
     Public Function GravaVenda(ByVal creg As cVenda) As Integer Implements WebServiceAplSoap.GravaVenda
-        Throw NaoServida()
+        Me.ExigeSessao()
+        If Me.Linha("Contatos", creg.codCliente) Is Nothing Then Throw New FaultException("codCliente is no contact's: " & creg.codCliente)
+        Dim venda = Me.LinhaParaGravar("Vendas", creg.codigo)
+        If venda Is Nothing Then Throw New FaultException("unknown sale: " & creg.codigo)
+        Copia(creg, venda)
+        Dim itens = Me.dados.Tables("Itens")
+        For Each antigo In Me.ItensDaVenda(CInt(venda("codigo")))
+            itens.Rows.Remove(antigo)
+        Next
+        Dim numero = 0
+        For Each item In If(creg.itens, New cVendaItem() {})
+            numero += 1
+            Dim novo = itens.NewRow()
+            Copia(item, novo)
+            novo("codVenda") = venda("codigo")
+            If item.codItem = 0 Then novo("codItem") = numero
+            itens.Rows.Add(novo)
+        Next
+        Return CInt(venda("codigo"))
     End Function
 
     Public Function GeraCobrancaVenda(ByVal codVenda As Integer, ByVal vencimento As Date, ByVal valor As Double) As Integer Implements WebServiceAplSoap.GeraCobrancaVenda
-        Throw NaoServida()
+        Me.ExigeSessao()
+        If Me.Linha("Vendas", codVenda) Is Nothing Then Throw New FaultException("unknown sale: " & codVenda)
+        If valor <= 0 Then Throw New FaultException("valor must be above 0")
+        Dim titulo = Me.LinhaParaGravar("Titulos", 0)
+        titulo("codVenda") = codVenda
+        titulo("vencimento") = vencimento.Date
+        titulo("valor") = valor
+        Return CInt(titulo("codigo"))
     End Function
 
     Public Function GeraLinkCobranca(ByVal codTitulo As Integer) As String Implements WebServiceAplSoap.GeraLinkCobranca
-        Throw NaoServida()
+        Me.ExigeSessao()
+        If Me.Linha("Titulos", codTitulo) Is Nothing Then Throw New FaultException("unknown titulo: " & codTitulo)
+        Return OperationContext.Current.Host.BaseAddresses(0).ToString() & "/cobranca/" & codTitulo
     End Function
 
     Public Function ProdutosListaCamposDisponiveis() As String Implements WebServiceAplSoap.ProdutosListaCamposDisponiveis
