@@ -65,6 +65,14 @@ Public Class Servico
         Return Objeto(Of T)(encontrada)
     End Function
 
+    ' The invoice with that codigo; a fault when there is none.
+    Private Function NotaFiscal(ByVal codNota As Integer) As DataRow
+        Me.ExigeSessao()
+        Dim nota = Me.Linha("NotasFiscais", codNota)
+        If nota Is Nothing Then Throw New FaultException("unknown nota fiscal: " & codNota)
+        Return nota
+    End Function
+
     Private Function ItensDaVenda(ByVal codVenda As Integer) As DataRow()
         Return Me.dados.Tables("Itens").AsEnumerable().Where(Function(r) CInt(r("codVenda")) = codVenda).OrderBy(Function(r) CInt(r("codItem"))).ToArray()
     End Function
@@ -160,16 +168,12 @@ Public Class Servico
         Return Me.Lista(parametros, "Contatos", Function(r) Contem(r("nome"), parametros.filtroNome) AndAlso (parametros.filtroGrupo = 0 OrElse CInt(r("grupo")) = parametros.filtroGrupo))
     End Function
 
-    Private Shared Function NaoServida() As FaultException
-        Return New FaultException("operation not served yet by the stand-in")
-    End Function
-
     Public Function AtividadesListaCamposDisponiveis() As String Implements WebServiceAplSoap.AtividadesListaCamposDisponiveis
-        Throw NaoServida()
+        Return Me.CamposDisponiveis("Atividades")
     End Function
 
     Public Function AtividadesLista(ByVal parametros As cAtividadesLista) As cAtividadesLista Implements WebServiceAplSoap.AtividadesLista
-        Throw NaoServida()
+        Return Me.Lista(parametros, "Atividades", Function(r) True)
     End Function
 
     Public Function VendasListaCamposDisponiveis() As String Implements WebServiceAplSoap.VendasListaCamposDisponiveis
@@ -230,22 +234,51 @@ Public Class Servico
     End Function
 
     Public Function ProdutosListaCamposDisponiveis() As String Implements WebServiceAplSoap.ProdutosListaCamposDisponiveis
-        Throw NaoServida()
+        Return Me.CamposDisponiveis("Produtos")
     End Function
 
     Public Function ProdutosBusca(ByVal nome As String, ByVal campos As String, ByVal filtro As String) As DataSet Implements WebServiceAplSoap.ProdutosBusca
-        Throw NaoServida()
+        Me.ExigeSessao()
+        Dim linhas As DataRow()
+        Try
+            linhas = Me.dados.Tables("Produtos").Select(filtro, "codigo")
+        Catch ex As InvalidExpressionException
+            Throw New FaultException("filtro does not parse: " & ex.Message)
+        End Try
+        Dim produtos = Me.Colunas("Produtos", linhas.Where(Function(r) Contem(r("nome"), nome)), campos)
+        If produtos Is Nothing Then Throw New FaultException("campos names a column that is not available: " & campos)
+        Dim resposta As New DataSet()
+        resposta.Tables.Add(produtos)
+        Return resposta
     End Function
 
     Public Function NotaFiscalCarrega(ByVal codNota As Integer) As Xml.XmlNode Implements WebServiceAplSoap.NotaFiscalCarrega
-        Throw NaoServida()
+        Dim nota = Me.NotaFiscal(codNota)
+        Dim documento As New Xml.XmlDocument()
+        Dim elemento = documento.CreateElement("NotaFiscal")
+        For Each coluna As DataColumn In nota.Table.Columns
+            Dim valor = nota(coluna)
+            elemento.AppendChild(documento.CreateElement(coluna.ColumnName)).InnerText = If(TypeOf valor Is Date,
+                Xml.XmlConvert.ToString(CDate(valor), Xml.XmlDateTimeSerializationMode.Unspecified), Convert.ToString(valor, Globalization.CultureInfo.InvariantCulture))
+        Next
+        Return elemento
     End Function
 
     Public Function NotaFiscalPrepara(ByVal codNota As Integer) As String Implements WebServiceAplSoap.NotaFiscalPrepara
-        Throw NaoServida()
+        Dim nota = Me.NotaFiscal(codNota)
+        If CStr(nota("situacao")) <> "digitada" Then Throw New FaultException("nota fiscal is not digitada: " & CStr(nota("situacao")))
+        nota("situacao") = "preparada"
+        Return CStr(nota("situacao"))
     End Function
 
     Public Function MarketingRegistraEmail(ByVal lista As Integer, ByVal nome As String, ByVal email As String) As String Implements WebServiceAplSoap.MarketingRegistraEmail
-        Throw NaoServida()
+        Me.ExigeSessao()
+        If String.IsNullOrEmpty(email) OrElse Not email.Contains("@") Then Throw New FaultException("not an e-mail address: " & email)
+        Dim emails = Me.dados.Tables("Emails")
+        If emails.AsEnumerable().Any(Function(r) CInt(r("lista")) = lista AndAlso String.Equals(CStr(r("email")), email, StringComparison.OrdinalIgnoreCase)) Then
+            Throw New FaultException(email & " is already on list " & lista)
+        End If
+        emails.Rows.Add(lista, nome, email)
+        Return "ok"
     End Function
 End Class
