@@ -49,9 +49,10 @@ Public Class Servico
     ' else the row with that codigo, or Nothing when there is none.
     Private Function LinhaParaGravar(ByVal tabela As String, ByVal codigo As Integer) As DataRow
         If codigo <> 0 Then Return Me.Linha(tabela, codigo)
-        Dim nova = Me.dados.Tables(tabela).NewRow()
-        nova("codigo") = Me.dados.Tables(tabela).AsEnumerable().Select(Function(r) CInt(r("codigo"))).DefaultIfEmpty(0).Max() + 1
-        Me.dados.Tables(tabela).Rows.Add(nova)
+        Dim linhas = Me.dados.Tables(tabela)
+        Dim nova = linhas.NewRow()
+        nova("codigo") = linhas.AsEnumerable().Select(Function(r) CInt(r("codigo"))).DefaultIfEmpty(0).Max() + 1
+        linhas.Rows.Add(nova)
         Return nova
     End Function
 
@@ -95,9 +96,13 @@ Public Class Servico
         Return obj
     End Function
 
+    Private Shared Function NomesDasColunas(ByVal tabela As DataTable) As String()
+        Return tabela.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray()
+    End Function
+
     Private Function CamposDisponiveis(ByVal tabela As String) As String
         Me.ExigeSessao()
-        Return String.Join(",", Me.dados.Tables(tabela).Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
+        Return String.Join(",", NomesDasColunas(Me.dados.Tables(tabela)))
     End Function
 
     ' A table named as tabela with the rows given and the columns in campos (every column when
@@ -105,7 +110,7 @@ Public Class Servico
     Private Function Colunas(ByVal tabela As String, ByVal linhas As IEnumerable(Of DataRow), ByVal campos As String) As DataTable
         Dim origem = Me.dados.Tables(tabela)
         Dim nomes = If(campos, "").Split(","c).Select(Function(c) c.Trim()).Where(Function(c) c <> "").ToArray()
-        If nomes.Length = 0 Then nomes = origem.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray()
+        If nomes.Length = 0 Then nomes = NomesDasColunas(origem)
         If nomes.Any(Function(c) Not origem.Columns.Contains(c)) Then Return Nothing
         Dim copia = origem.Clone()
         For Each r In linhas
