@@ -322,14 +322,7 @@ Partial Public Class cContato
     Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
     
     Protected Sub RaisePropertyChanged(ByVal propertyName As String)
-        ' The delegate is copied to a local before the null test. A handler removed on another
-        ' thread between the test and the call then cannot cause a NullReferenceException.
-        ' PropertyChangedEvent is the hidden field Visual Basic creates for the
-        ' PropertyChanged event.
-        Dim propertyChanged As System.ComponentModel.PropertyChangedEventHandler = Me.PropertyChangedEvent
-        If (Not (propertyChanged) Is Nothing) Then
-            propertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
-        End If
+        RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
     End Sub
 End Class
 
