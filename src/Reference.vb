@@ -242,8 +242,8 @@ Public Class cVenda
     Implements System.ComponentModel.INotifyPropertyChanged
     
     ''' <summary>
-    ''' An order. resultado is element 0, as in every type in this file, and the item array
-    ''' comes last at Order 8.
+    ''' An order. resultado is element 0, as in every type in this file but cVendaItem, and the
+    ''' item array comes last at Order 8.
     ''' </summary>
     Private resultadoField As EResultado
     
