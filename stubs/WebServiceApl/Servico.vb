@@ -186,11 +186,10 @@ Public Class Servico
     End Function
 
     Public Function VendasLista(ByVal parametros As cVendasLista) As cVendasLista Implements WebServiceAplSoap.VendasLista
-        Dim p = parametros
-        Return Me.Lista(parametros, "Vendas", Function(r) (p.filtroVendedor = 0 OrElse CInt(r("codVendedor")) = p.filtroVendedor) AndAlso
-            (String.IsNullOrEmpty(p.filtroSituacao) OrElse String.Equals(r("situacao").ToString(), p.filtroSituacao, StringComparison.OrdinalIgnoreCase)) AndAlso
-            (p.dataIni = Date.MinValue OrElse CDate(r("dataPedido")).Date >= p.dataIni.Date) AndAlso
-            (p.dataFin = Date.MinValue OrElse CDate(r("dataPedido")).Date <= p.dataFin.Date))
+        Return Me.Lista(parametros, "Vendas", Function(r) (parametros.filtroVendedor = 0 OrElse CInt(r("codVendedor")) = parametros.filtroVendedor) AndAlso
+            (String.IsNullOrEmpty(parametros.filtroSituacao) OrElse String.Equals(r("situacao").ToString(), parametros.filtroSituacao, StringComparison.OrdinalIgnoreCase)) AndAlso
+            (parametros.dataIni = Date.MinValue OrElse CDate(r("dataPedido")).Date >= parametros.dataIni.Date) AndAlso
+            (parametros.dataFin = Date.MinValue OrElse CDate(r("dataPedido")).Date <= parametros.dataFin.Date))
     End Function
 
     Public Function BuscaVendaCodigo(ByVal codigo As String) As cVenda Implements WebServiceAplSoap.BuscaVendaCodigo
